@@ -269,7 +269,7 @@ Public Class suite
     Private Sub imgimpostazioni_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imgimpostazioni.Click
         Dim pathname As String = Application.StartupPath
         imgimpostazioni.ImageLocation = pathname & "\buttons\impostazioni_p.png"
-        settings.ShowDialog()
+        config.ShowDialog()
     End Sub
 
     Private Sub imgimpostazioni_MouseDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles imgimpostazioni.MouseEnter
