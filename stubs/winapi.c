@@ -128,9 +128,10 @@ int WritePrivateProfileString(const char *lpAppName, const char *lpKeyName, cons
         return 0;
     }
     if (key_at >= 0) {
-        const char *eq = strchr(text + key_at, '=');
-        fwrite(text, 1, eq + 1 - text, f);
-        fputs(lpString, f);
+        char name[1024];
+        trimmed(text + key_at, strchr(text + key_at, '='), name, sizeof name);
+        fwrite(text, 1, key_at, f);
+        fprintf(f, "%s=%s", name, lpString);
         fputs(text + key_end, f);
     } else if (section_end >= 0) {
         fwrite(text, 1, section_end, f);
