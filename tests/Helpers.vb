@@ -42,6 +42,17 @@ Friend Module Helpers
         Return True
     End Function
 
+    ' Runs change, then the message loop until the picture that it set by ImageLocation has
+    ' loaded: Mono's PictureBox refuses a new ImageLocation while one is still loading.
+    Friend Sub Loaded(ByVal box As PictureBox, ByVal change As Action)
+        Dim done As Boolean
+        Dim handler As ComponentModel.AsyncCompletedEventHandler = Sub(sender, e) done = True
+        AddHandler box.LoadCompleted, handler
+        change()
+        Pump(Function() done)
+        RemoveHandler box.LoadCompleted, handler
+    End Sub
+
     ' Raises a control's event as a person's mouse would: "OnClick", "OnMouseEnter"...
     Friend Sub Raise(ByVal control As Control, ByVal handler As String)
         GetType(Control).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
@@ -77,7 +88,7 @@ Friend Module Helpers
                                 stream.Write(answer, 0, answer.Length)
                             End Using
                         Loop
-                    Catch stopped As Net.Sockets.SocketException
+                    Catch stopped As Exception
                     End Try
                 End Sub) With {.IsBackground = True}
             serve.Start()

@@ -30,7 +30,7 @@ Public Class ToolTests
 
     ' The lines that the tool's stand-in logged, one a start, each argument in brackets.
     Private Shared Function Started(ByVal tool As String) As String()
-        If Not Pump(Function() File.Exists(LogOf(tool))) Then Return {}
+        If Not Pump(Function() File.Exists(LogOf(tool)) AndAlso New FileInfo(LogOf(tool)).Length > 0) Then Return {}
         Return File.ReadAllLines(LogOf(tool))
     End Function
 
@@ -59,7 +59,7 @@ Public Class ToolTests
             Assert.Equal({"[22] [22]"}, Started("iTunnel"))
             Assert.Equal({"[-N] [-D] [1080] [root@127.0.0.1] [-pw] [" & Password & "]"}, Started("iConnect"))
             Assert.Equal({"[sftp://root:" & Password & "@127.0.0.1]"}, Started("FileBrowser"))
-            Assert.True(File.GetLastWriteTimeUtc(LogOf("iTunnel")) < File.GetLastWriteTimeUtc(LogOf("iConnect")))
+            Assert.True(Process.GetProcessesByName("iTunnel").Single().Id < Process.GetProcessesByName("iConnect").Single().Id)
         End Using
     End Sub
 
