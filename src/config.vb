@@ -20,8 +20,9 @@ Public Class config
         Me.DialogResult = DialogResult.OK
     End Sub
 
+    ' Cancel is set, not left to Close: Mono keeps the last DialogResult of this default instance.
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Me.Close()
+        Me.DialogResult = DialogResult.Cancel
     End Sub
 
 End Class

@@ -44,13 +44,23 @@ Public Class DeviceDialogTests
         End Using
     End Sub
 
+    ' Exit leaves First=1, so a reload asks again; a Save from the Settings button in between
+    ' must not count as this answer.
     <Fact>
     Public Sub FirstRunClosedWithExitOpensNoDeviceDialog()
         Prepare("First=1|LastDevice=1|connection=tunnel|checkupdates=0")
-        Using form As suite = MainWindow(), settings As New Answer(Of config)(Sub(dialog) dialog.Button2.PerformClick()),
-                devices As New Answer(Of dispositivo)(Sub(dialog) dialog.Close())
-            form.Show()
-            Assert.True(settings.Shown)
+        Using form As suite = MainWindow(), devices As New Answer(Of dispositivo)(Sub(dialog) dialog.Close())
+            Using settings As New Answer(Of config)(Sub(dialog) dialog.Button2.PerformClick())
+                Loaded(form.imgdevice, AddressOf form.Show)
+                Assert.True(settings.Shown)
+            End Using
+            Using settings As New Answer(Of config)(Sub(dialog) dialog.Button1.PerformClick())
+                Raise(form.imgimpostazioni, "OnClick")
+            End Using
+            Using settings As New Answer(Of config)(Sub(dialog) dialog.Button2.PerformClick())
+                Loaded(form.imgdevice, AddressOf form.cmddisp2.PerformClick)
+                Assert.True(settings.Shown)
+            End Using
             Assert.False(devices.Shown)
         End Using
         Assert.Contains("First=1", ReadIni("conf.ini"))
