@@ -490,6 +490,9 @@ Public Class suite
         Dim pathname As String = Application.StartupPath
         imgdispositivo.ImageLocation = pathname & "\buttons\dispositivo_p.png"
         dispositivo.ShowDialog()
+        ' Under Mono a Save restarts from inside this dialog's loop, so only that loop ends and
+        ' this window is already disposed: the old instance ends here.
+        If Me.IsDisposed Then End
     End Sub
 
     Private Sub imgdispositivo_MouseDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles imgdispositivo.MouseEnter
@@ -570,6 +573,13 @@ Public Class suite
         Me.Visible = True
         Application.Exit()
 
+    End Sub
+
+    Private Sub suite_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+        ' Under Mono a tray icon still shown at exit keeps the process from ending. Exit Suite,
+        ' the close button and a restart all close this window first.
+        notify.Visible = False
+        networkicon.Visible = False
     End Sub
 
     Private Sub ShowSuiteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowSuiteToolStripMenuItem.Click

@@ -46,6 +46,18 @@ Public Class SuiteTests
         End Using
     End Sub
 
+    ' Under Mono a tray icon still shown at exit keeps the process running.
+    <Fact>
+    Public Sub ClosingTheWindowTakesBothTrayIconsAway()
+        Prepare()
+        Using form As suite = MainWindow()
+            form.Show()
+            form.Close()
+            Assert.False(form.notify.Visible)
+            Assert.False(form.networkicon.Visible)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub PictureButtonsShowTheirHoverAndPressedArt()
         Prepare()
