@@ -127,14 +127,13 @@ Public Class dispositivo
         wifi = wifiip.Text
         port = txtport.Text
         pass = txtpass.Text
-        ' dev is a String compared with numbers, so VB converts it. Text that is not a number
-        ' raises InvalidCastException here.
+        ' Only LastDevice values 1 to 3 select a section.
         dev = IniRead(iniplace & "\conf.ini", "Suite", "LastDevice")
-        If dev = 1 Then
+        If dev = "1" Then
             up = "Device1"
-        ElseIf dev = 2 Then
+        ElseIf dev = "2" Then
             up = "Device2"
-        ElseIf dev = 3 Then
+        ElseIf dev = "3" Then
             up = "Device3"
         End If
         ' Only name, Wi-Fi address and password are required. A group with no option checked
@@ -191,14 +190,15 @@ Public Class dispositivo
     End Sub
 
     Private Sub settings_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim iniplace, up, dev As String
+        Dim up As String = ""
+        Dim iniplace, dev As String
         iniplace = Application.StartupPath
         dev = IniRead(iniplace & "\conf.ini", "Suite", "LastDevice")
-        If dev = 1 Then
+        If dev = "1" Then
             up = "Device1"
-        ElseIf dev = 2 Then
+        ElseIf dev = "2" Then
             up = "Device2"
-        ElseIf dev = 3 Then
+        ElseIf dev = "3" Then
             up = "Device3"
         End If
         txtname.Text = IniRead(iniplace & "\device.ini", up, "Name")

@@ -90,7 +90,7 @@ Public Class suite
     End Function
 
     Private Sub suite_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim devicestring As String
+        Dim devicestring As String = ""
         Dim devicename As String
         Dim firmware As String
         Dim space As String
@@ -119,20 +119,20 @@ Public Class suite
 
         Dim deviceraw As String = IniRead(pathname & "\conf.ini", "Suite", "LastDevice", "", False)
 
-        ' Only LastDevice values 1 to 3 select a section. The tray menu check marks follow the
-        ' same choice.
-        If deviceraw = 1 Then
+        ' Only LastDevice values 1 to 3 select a section; any other value leaves devicestring
+        ' empty, so the device keys read as empty. The tray menu check marks follow the same choice.
+        If deviceraw = "1" Then
             devicestring = "Device1"
             Device1ToolStripMenuItem.Checked = True
             Device2ToolStripMenuItem.Checked = False
             Device3ToolStripMenuItem.Checked = False
 
-        ElseIf deviceraw = 2 Then
+        ElseIf deviceraw = "2" Then
             devicestring = "Device2"
             Device1ToolStripMenuItem.Checked = False
             Device2ToolStripMenuItem.Checked = True
             Device3ToolStripMenuItem.Checked = False
-        ElseIf deviceraw = 3 Then
+        ElseIf deviceraw = "3" Then
             devicestring = "Device3"
             Device1ToolStripMenuItem.Checked = False
             Device2ToolStripMenuItem.Checked = False
@@ -167,7 +167,7 @@ Public Class suite
 
         Dim confighere As String = IniRead(pathname & "\device.ini", devicestring, "ConfDone", "", False)
         ' A ConfDone of 0 replaces the info line built above with a set-up prompt.
-        If confighere = 0 Then
+        If confighere = "0" Then
             lblinfo.Text = "Set up this new device! Press 'Devices'!"
         End If
 
@@ -310,7 +310,7 @@ Public Class suite
         Dim ret As IntPtr
 
         Dim deviceraw As String
-        Dim devicestring As String
+        Dim devicestring As String = ""
         Dim wifiip As String
         Dim password As String
         Dim pathname As String = Application.StartupPath
@@ -319,13 +319,13 @@ Public Class suite
 
         deviceraw = IniRead(pathname & "\conf.ini", "Suite", "LastDevice", "", False)
 
-        If deviceraw = 1 Then
+        If deviceraw = "1" Then
             devicestring = "Device1"
 
-        ElseIf deviceraw = 2 Then
+        ElseIf deviceraw = "2" Then
             devicestring = "Device2"
 
-        ElseIf deviceraw = 3 Then
+        ElseIf deviceraw = "3" Then
             devicestring = "Device3"
 
         End If
@@ -384,19 +384,19 @@ Public Class suite
         Dim wifiip As String
         Dim password As String
         Dim deviceraw As String
-        Dim devicestring As String
+        Dim devicestring As String = ""
 
         imgputty.ImageLocation = pathname & "\buttons\putty_p.png"
 
         deviceraw = IniRead(pathname & "\conf.ini", "Suite", "LastDevice", "", False)
 
-        If deviceraw = 1 Then
+        If deviceraw = "1" Then
             devicestring = "Device1"
 
-        ElseIf deviceraw = 2 Then
+        ElseIf deviceraw = "2" Then
             devicestring = "Device2"
 
-        ElseIf deviceraw = 3 Then
+        ElseIf deviceraw = "3" Then
             devicestring = "Device3"
 
         End If
@@ -436,19 +436,19 @@ Public Class suite
         Dim wifiip As String
         Dim password As String
         Dim deviceraw As String
-        Dim devicestring As String
+        Dim devicestring As String = ""
 
         imgwinscp.ImageLocation = pathname & "\buttons\winscp_p.png"
 
         deviceraw = IniRead(pathname & "\conf.ini", "Suite", "LastDevice", "", False)
 
-        If deviceraw = 1 Then
+        If deviceraw = "1" Then
             devicestring = "Device1"
 
-        ElseIf deviceraw = 2 Then
+        ElseIf deviceraw = "2" Then
             devicestring = "Device2"
 
-        ElseIf deviceraw = 3 Then
+        ElseIf deviceraw = "3" Then
             devicestring = "Device3"
 
         End If

@@ -16,6 +16,27 @@ Public Class SuiteTests
         End Using
     End Sub
 
+    ' Neither key is required: without LastDevice no section is read, without ConfDone no
+    ' set-up prompt is shown.
+    <Fact>
+    Public Sub StartAndTheDeviceDialogGoOnWithoutLastDeviceOrConfDone()
+        Prepare("First=0|connection=tunnel|checkupdates=0")
+        Using form As suite = MainWindow()
+            form.Show()
+            Assert.Equal("Using:  -  -  - IP: ", form.lblinfo.Text)
+        End Using
+        Using dialog As New dispositivo()
+            dialog.Show()
+            Assert.Equal("", dialog.txtname.Text)
+        End Using
+        Prepare()
+        WriteIni("device.ini", "[Device1]|Name=Bare|Firmware=2.0|Size=8 GB|WiFiIp=127.0.0.8")
+        Using form As suite = MainWindow()
+            form.Show()
+            Assert.Equal("Using: Bare - 2.0 - 8 GB - IP: 127.0.0.8", form.lblinfo.Text)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub SelectingADeviceWritesLastDeviceAndReloads()
         Prepare()

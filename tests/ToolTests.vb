@@ -63,6 +63,21 @@ Public Class ToolTests
         End Using
     End Sub
 
+    ' Without a LastDevice no section is chosen, so the tools start with empty values.
+    <Fact>
+    Public Sub ToolsStartWithoutALastDevice()
+        Prepare("First=0|connection=wifi|checkupdates=0")
+        Using form As suite = MainWindow()
+            form.Show()
+            Raise(form.imgplink, "OnClick")
+            Raise(form.imgputty, "OnClick")
+            Raise(form.imgwinscp, "OnClick")
+            Assert.Equal({"[-N] [-D] [1080] [root@] [-pw] []"}, Started("iConnect"))
+            Assert.Equal({"[root@] [-pw] []"}, Started("Terminal"))
+            Assert.Equal({"[sftp://root:@]"}, Started("FileBrowser"))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub StatusFollowsTheToolsAndTheStopIconsEndEveryOneOfThatName()
         Prepare()
