@@ -199,8 +199,14 @@ Public Class suite
             If check = "1" Then
                 ' The old copy is deleted before the download, so the IniRead below reads the
                 ' fresh file.
-                My.Computer.FileSystem.DeleteFile(pathname & "\data\lastversion.ini")
-                My.Computer.Network.DownloadFile("http://www.lorvarel.net/itunnel/lastversion.ini", pathname & "\data\lastversion.ini")
+                If My.Computer.FileSystem.FileExists(pathname & "\data\lastversion.ini") Then _
+                    My.Computer.FileSystem.DeleteFile(pathname & "\data\lastversion.ini")
+                Try
+                    My.Computer.Network.DownloadFile("http://www.lorvarel.net/itunnel/lastversion.ini", pathname & "\data\lastversion.ini")
+                Catch unreachable As System.Net.WebException
+                    ' Without the update server's answer there is nothing to compare.
+                    Exit Sub
+                End Try
 
                 ' "0.0" is returned when the downloaded file has no OnlineVersion key.
                 updatecheck = IniRead(pathname & "\data\lastversion.ini", "Suite", "OnlineVersion", "0.0", False)
@@ -227,9 +233,15 @@ Public Class suite
 
         ' Without a network the click does nothing, not even the pressed image.
         If My.Computer.Network.IsAvailable Then
-            My.Computer.FileSystem.DeleteFile(pathname & "\data\lastversion.ini")
+            If My.Computer.FileSystem.FileExists(pathname & "\data\lastversion.ini") Then _
+                My.Computer.FileSystem.DeleteFile(pathname & "\data\lastversion.ini")
             imgaggiorna.ImageLocation = pathname & "\buttons\aggiorna_p.png"
-            My.Computer.Network.DownloadFile("http://www.lorvarel.net/itunnel/lastversion.ini", pathname & "\data\lastversion.ini")
+            Try
+                My.Computer.Network.DownloadFile("http://www.lorvarel.net/itunnel/lastversion.ini", pathname & "\data\lastversion.ini")
+            Catch unreachable As System.Net.WebException
+                ' Without the update server's answer there is nothing to compare.
+                Exit Sub
+            End Try
 
             updatecheck = IniRead(pathname & "\data\lastversion.ini", "Suite", "OnlineVersion", "0.0", False)
             suiteversion = IniRead(pathname & "\conf.ini", "Suite", "Version", "0.0", False)

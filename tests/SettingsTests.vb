@@ -29,10 +29,12 @@ Public Class SettingsTests
     End Sub
 
     <Theory>
-    <InlineData("2.8", GetType(updatenotok))>
-    <InlineData("2.7", GetType(updateok))>
-    Public Sub UpdateButtonFetchesTheLastVersionAndSaysWhetherItDiffers(ByVal online As String, ByVal says As Type)
+    <InlineData("2.8", GetType(updatenotok), True)>
+    <InlineData("2.7", GetType(updateok), False)>
+    Public Sub UpdateButtonFetchesTheLastVersionAndSaysWhetherItDiffers(ByVal online As String, ByVal says As Type, ByVal earlierCopy As Boolean)
         Prepare()
+        If earlierCopy Then WriteIni(Path.Combine("data", "lastversion.ini"), "[Suite]|OnlineVersion=0.1") _
+            Else File.Delete(Path.Combine(Folder, "data", "lastversion.ini"))
         Dim served As String = "[Suite]" & vbCrLf & "OnlineVersion=" & online & vbCrLf
         Dim shown As Form = Nothing
         Using server As New UpdateServer(served), form As suite = MainWindow(), answer As New Answer(Of Form)(
@@ -52,12 +54,27 @@ Public Class SettingsTests
     Public Sub StartChecksForUpdatesWhenAskedAndShowsABalloonForAnotherVersion()
         Prepare("First=0|LastDevice=1|connection=tunnel|checkupdates=1")
         Dim served As String = "[Suite]" & vbCrLf & "OnlineVersion=3.0" & vbCrLf
+        File.Delete(Path.Combine(Folder, "data", "lastversion.ini"))
         Using server As New UpdateServer(served), form As suite = MainWindow()
             form.Show()
             Assert.Single(server.Requests)
             Assert.Equal("iPhone Tunnel Suite: Update Avaible!", form.notify.BalloonTipTitle)
         End Using
         Assert.Equal(served, ReadIni(Path.Combine("data", "lastversion.ini")))
+    End Sub
+
+    ' An update server that cannot be reached leaves nothing to compare: no balloon, no dialog.
+    <Fact>
+    Public Sub StartAndUpdateButtonGoOnWhenTheServerCannotBeReached()
+        Prepare("First=0|LastDevice=1|connection=tunnel|checkupdates=1")
+        Dim gone As New UpdateServer("")
+        gone.Dispose()
+        Using form As suite = MainWindow(), answer As New Answer(Of Form)(Sub(dialog) dialog.Close())
+            form.Show()
+            Assert.Equal("", form.notify.BalloonTipTitle)
+            Raise(form.imgaggiorna, "OnClick")
+            Assert.False(answer.Shown)
+        End Using
     End Sub
 
 End Class
