@@ -479,9 +479,10 @@ Public Class suite
         End If
 
 
-        ' The whole URL, password included, is passed as a single quoted argument.
+        ' The whole URL, password included, is passed as a single quoted argument. The password
+        ' is escaped for the URL, so an @, : or / in it does not end the user part.
         Shell(pathname & "\FileBrowser\FileBrowser.exe " & QuoteArg("sftp://root:" & _
-        password & "@" & wifiip), AppWinStyle.NormalFocus, True, 10)
+        Uri.EscapeDataString(password) & "@" & wifiip), AppWinStyle.NormalFocus, True, 10)
 
 
     End Sub

@@ -7,7 +7,7 @@ Friend Module Helpers
     Friend ReadOnly Folder As String = Application.StartupPath
 
     Friend Const Device1 As String = "Pocket ñ"
-    Friend Const Password As String = "al pine""x"
+    Friend Const Password As String = "al pine""x@:/"
 
     ' Lays conf.ini and device.ini anew: device 1 is set up, devices 2 and 3 are not. conf
     ' holds the [Suite] keys besides Version, separated by "|".

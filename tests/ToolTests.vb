@@ -4,6 +4,9 @@ Public Class ToolTests
 
     Private Shared ReadOnly Tools As String() = {"iTunnel", "iConnect", "Terminal", "FileBrowser"}
 
+    ' The password as the file browser's URL holds it.
+    Private Const UrlPassword As String = "al%20pine%22x%40%3A%2F"
+
     Public Sub New()
         EndTools()
         For Each tool As String In Tools
@@ -44,7 +47,7 @@ Public Class ToolTests
             form.FileBrowserToolStripMenuItem.PerformClick()
             Assert.Equal({"[-N] [-D] [1080] [root@127.0.0.9] [-pw] [" & Password & "]"}, Started("iConnect"))
             Assert.Equal({"[root@127.0.0.9] [-pw] [" & Password & "]"}, Started("Terminal"))
-            Assert.Equal({"[sftp://root:" & Password & "@127.0.0.9]"}, Started("FileBrowser"))
+            Assert.Equal({"[sftp://root:" & UrlPassword & "@127.0.0.9]"}, Started("FileBrowser"))
             Assert.False(File.Exists(LogOf("iTunnel")))
         End Using
     End Sub
@@ -58,7 +61,7 @@ Public Class ToolTests
             Raise(form.imgwinscp, "OnClick")
             Assert.Equal({"[22] [22]"}, Started("iTunnel"))
             Assert.Equal({"[-N] [-D] [1080] [root@127.0.0.1] [-pw] [" & Password & "]"}, Started("iConnect"))
-            Assert.Equal({"[sftp://root:" & Password & "@127.0.0.1]"}, Started("FileBrowser"))
+            Assert.Equal({"[sftp://root:" & UrlPassword & "@127.0.0.1]"}, Started("FileBrowser"))
             Assert.True(Process.GetProcessesByName("iTunnel").Single().Id < Process.GetProcessesByName("iConnect").Single().Id)
         End Using
     End Sub
