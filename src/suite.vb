@@ -364,9 +364,9 @@ Public Class suite
         Shell(pathname & "\iConnect\iConnect.exe -N -D 1080 " & QuoteArg("root@" & _
         wifiip) & " -pw " & QuoteArg(password), AppWinStyle.Hide, True, 10)
 
-        ' The console window is looked up by its class and by this executable's path as the title.
-        ' If no window matches, no keys are sent.
-        ret = FindWindow("ConsoleWindowClass", Application.ExecutablePath)
+        ' The console window is looked up by its class and by the client's path, which is its
+        ' title. If no window matches, no keys are sent.
+        ret = FindWindow("ConsoleWindowClass", pathname & "\iConnect\iConnect.exe")
 
         If ret = IntPtr.Zero Then
             Exit Sub
