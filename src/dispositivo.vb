@@ -71,8 +71,7 @@ Public Class dispositivo
 #End Region
 
     ''' <summary>
-    ''' This also runs when the option is unchecked, since it never tests Checked. Disabling an
-    ''' option that is already checked leaves it checked, so Save can still write it.
+    ''' This also runs when the option is unchecked, since it never tests Checked.
     ''' </summary>
     Private Sub iphone2_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles iphone2.CheckedChanged
         firm1.Enabled = True
@@ -119,8 +118,17 @@ Public Class dispositivo
         size4.Enabled = True
     End Sub
 
+    ''' <summary>
+    ''' An option that the chosen model disables is unchecked as well, so Save cannot write it.
+    ''' </summary>
+    Private Sub option_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles firm1.EnabledChanged, _
+        firm2.EnabledChanged, firm3.EnabledChanged, firm4.EnabledChanged, firm5.EnabledChanged, size1.EnabledChanged, size4.EnabledChanged
+        If Not sender.Enabled Then sender.Checked = False
+    End Sub
+
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim up, iniplace, name, tunnel, wifi, port, pass, dev As String
+        Dim up As String = ""
+        Dim iniplace, name, tunnel, wifi, port, pass, dev As String
         iniplace = Application.StartupPath
         name = txtname.Text
         tunnel = tunnelip.Text
