@@ -225,7 +225,7 @@ Public Class suite
 
     End Sub
 
-    Private Sub imgiaggiorna_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imgaggiorna.Click
+    Private Sub imgaggiorna_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imgaggiorna.Click
         Dim updatecheck As String
         Dim suiteversion As String
         Dim updatecheck_nocomp As String
@@ -264,16 +264,15 @@ Public Class suite
     End Sub
 
     ''' <summary>
-    ''' Despite its name this handles MouseEnter. The _h image is the hover state, and the
-    ''' MouseLeave handler restores the plain image.
+    ''' The _h image is the hover state, and the MouseLeave handler restores the plain image.
     ''' </summary>
-    Private Sub imgaggiorna_MouseDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles imgaggiorna.MouseEnter
+    Private Sub imgaggiorna_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles imgaggiorna.MouseEnter
         Dim pathname As String = Application.StartupPath
         imgaggiorna.ImageLocation = pathname & "\buttons\aggiorna_h.png"
 
     End Sub
 
-    Private Sub imgaggiorna_MouseUp(ByVal sender As Object, ByVal e As System.EventArgs) Handles imgaggiorna.MouseLeave
+    Private Sub imgaggiorna_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles imgaggiorna.MouseLeave
         Dim pathname As String = Application.StartupPath
         imgaggiorna.ImageLocation = pathname & "\buttons\aggiorna.png"
     End Sub
@@ -284,13 +283,13 @@ Public Class suite
         config.ShowDialog()
     End Sub
 
-    Private Sub imgimpostazioni_MouseDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles imgimpostazioni.MouseEnter
+    Private Sub imgimpostazioni_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles imgimpostazioni.MouseEnter
         Dim pathname As String = Application.StartupPath
         imgimpostazioni.ImageLocation = pathname & "\buttons\impostazioni_h.png"
 
     End Sub
 
-    Private Sub imgimpostazioni_MouseUp(ByVal sender As Object, ByVal e As System.EventArgs) Handles imgimpostazioni.MouseLeave
+    Private Sub imgimpostazioni_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles imgimpostazioni.MouseLeave
         Dim pathname As String = Application.StartupPath
         imgimpostazioni.ImageLocation = pathname & "\buttons\impostazioni.png"
 
@@ -304,13 +303,13 @@ Public Class suite
         Shell(pathname & "\iTunnel\iTunnel.exe 22 22", AppWinStyle.Hide, True, 10)
     End Sub
 
-    Private Sub imgitunnel_MouseDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles imgitunnel.MouseEnter
+    Private Sub imgitunnel_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles imgitunnel.MouseEnter
         Dim pathname As String = Application.StartupPath
         imgitunnel.ImageLocation = pathname & "\buttons\itunnel_h.png"
 
     End Sub
 
-    Private Sub imgitunnel_MouseUp(ByVal sender As Object, ByVal e As System.EventArgs) Handles imgitunnel.MouseLeave
+    Private Sub imgitunnel_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles imgitunnel.MouseLeave
         Dim pathname As String = Application.StartupPath
         imgitunnel.ImageLocation = pathname & "\buttons\itunnel.png"
 
@@ -380,12 +379,12 @@ Public Class suite
 
     End Sub
 
-    Private Sub imgplink_MouseDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles imgplink.MouseEnter
+    Private Sub imgplink_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles imgplink.MouseEnter
         Dim pathname As String = Application.StartupPath
         imgplink.ImageLocation = pathname & "\buttons\plink_h.png"
     End Sub
 
-    Private Sub imgplink_MouseUp(ByVal sender As Object, ByVal e As System.EventArgs) Handles imgplink.MouseLeave
+    Private Sub imgplink_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles imgplink.MouseLeave
         Dim pathname As String = Application.StartupPath
         imgplink.ImageLocation = pathname & "\buttons\plink.png"
     End Sub
@@ -433,12 +432,12 @@ Public Class suite
 
     End Sub
 
-    Private Sub imgputty_MouseDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles imgputty.MouseEnter
+    Private Sub imgputty_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles imgputty.MouseEnter
         Dim pathname As String = Application.StartupPath
         imgputty.ImageLocation = pathname & "\buttons\putty_h.png"
     End Sub
 
-    Private Sub imgputty_MouseUp(ByVal sender As Object, ByVal e As System.EventArgs) Handles imgputty.MouseLeave
+    Private Sub imgputty_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles imgputty.MouseLeave
         Dim pathname As String = Application.StartupPath
         imgputty.ImageLocation = pathname & "\buttons\putty.png"
     End Sub
@@ -488,12 +487,12 @@ Public Class suite
     End Sub
 
 
-    Private Sub imgwinscp_MouseDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles imgwinscp.MouseEnter
+    Private Sub imgwinscp_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles imgwinscp.MouseEnter
         Dim pathname As String = Application.StartupPath
         imgwinscp.ImageLocation = pathname & "\buttons\winscp_h.png"
     End Sub
 
-    Private Sub imgwinscp_MouseUp(ByVal sender As Object, ByVal e As System.EventArgs) Handles imgwinscp.MouseLeave
+    Private Sub imgwinscp_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles imgwinscp.MouseLeave
         Dim pathname As String = Application.StartupPath
         imgwinscp.ImageLocation = pathname & "\buttons\winscp.png"
     End Sub
@@ -508,13 +507,13 @@ Public Class suite
         If Me.IsDisposed Then End
     End Sub
 
-    Private Sub imgdispositivo_MouseDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles imgdispositivo.MouseEnter
+    Private Sub imgdispositivo_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles imgdispositivo.MouseEnter
         Dim pathname As String = Application.StartupPath
         imgdispositivo.ImageLocation = pathname & "\buttons\dispositivo_h.png"
 
     End Sub
 
-    Private Sub imgdispositivo_MouseUp(ByVal sender As Object, ByVal e As System.EventArgs) Handles imgdispositivo.MouseLeave
+    Private Sub imgdispositivo_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles imgdispositivo.MouseLeave
         Dim pathname As String = Application.StartupPath
         imgdispositivo.ImageLocation = pathname & "\buttons\dispositivo.png"
 
