@@ -128,9 +128,8 @@ Public Class dispositivo
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim up As String = ""
-        Dim iniplace, name, tunnel, wifi, port, pass, dev As String
+        Dim iniplace, tunnel, wifi, port, pass, dev As String
         iniplace = Application.StartupPath
-        name = txtname.Text
         tunnel = tunnelip.Text
         wifi = wifiip.Text
         port = txtport.Text

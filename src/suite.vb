@@ -96,7 +96,6 @@ Public Class suite
         Dim space As String
         Dim suiteversion As String
         Dim wifiip As String
-        Dim devicestring_nocomp As String
         Dim updatecheck As String
 
         Dim pathname As String = Application.StartupPath
@@ -210,7 +209,6 @@ Public Class suite
 
                 ' "0.0" is returned when the downloaded file has no OnlineVersion key.
                 updatecheck = IniRead(pathname & "\data\lastversion.ini", "Suite", "OnlineVersion", "0.0", False)
-                devicestring_nocomp = Mid(updatecheck, 1, 1) & Mid(updatecheck, 3, 1)
                 ' This is an exact string comparison. Any difference from the local Version, older
                 ' or newer, shows the balloon.
                 If Not suiteversion = updatecheck Then
@@ -228,7 +226,6 @@ Public Class suite
     Private Sub imgaggiorna_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imgaggiorna.Click
         Dim updatecheck As String
         Dim suiteversion As String
-        Dim updatecheck_nocomp As String
         Dim pathname As String = Application.StartupPath
 
         ' Without a network the click does nothing, not even the pressed image.
@@ -245,7 +242,6 @@ Public Class suite
 
             updatecheck = IniRead(pathname & "\data\lastversion.ini", "Suite", "OnlineVersion", "0.0", False)
             suiteversion = IniRead(pathname & "\conf.ini", "Suite", "Version", "0.0", False)
-            updatecheck_nocomp = Mid(updatecheck, 1, 1) & Mid(updatecheck, 3, 1)
             ' updatenotok is shown when the versions differ, and updateok when they match.
             If Not suiteversion = updatecheck Then
                 updatenotok.ShowDialog()
@@ -317,7 +313,6 @@ Public Class suite
 
 
     Private Sub imgplink_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imgplink.Click
-        Dim ss As Object
         Dim ret As IntPtr
 
         Dim deviceraw As String
@@ -373,7 +368,7 @@ Public Class suite
 
         ' The window is brought to the front first, because SendKeys types into whichever window
         ' has focus. SendWait makes the "y" be processed before Enter is queued.
-        ss = SetForegroundWindow(ret)
+        SetForegroundWindow(ret)
         SendKeys.SendWait("y")
         SendKeys.Send("{ENTER}")
 
@@ -548,7 +543,6 @@ Public Class suite
     Private Sub timer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles timer.Tick
         Dim iconnectstring As String
         Dim itunnelstring As String
-        Dim pathname As String = Application.StartupPath
 
         ' Any running instance counts. The label and the tray text are refreshed on every tick.
         If Process.GetProcessesByName("iTunnel").Length >= 1 Then
