@@ -1,4 +1,4 @@
-' The first run (job 2) and the device dialog (job 4).
+' The first run and the device dialog.
 Public Class DeviceDialogTests
 
     <Fact>

@@ -1,4 +1,4 @@
-' The suite settings dialog (job 5) and the update check (job 6).
+' The suite settings dialog and the update check.
 Public Class SettingsTests
 
     <Fact>

@@ -1,4 +1,4 @@
-' The main window: start, device choice, tray and picture buttons (jobs 1, 3, 13, 14).
+' The main window: start, device choice, tray and picture buttons.
 Public Class SuiteTests
 
     <Fact>

@@ -1,4 +1,4 @@
-' The four device tools (jobs 7 to 10), their status (job 11) and the stop icons (job 12).
+' The four device tools, their status and the stop icons.
 Public Class ToolTests
     Implements IDisposable
 
