@@ -196,7 +196,7 @@ Public Class dispositivo
         End If
     End Sub
 
-    Private Sub settings_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub dispositivo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim up As String = ""
         Dim iniplace, dev As String
         iniplace = Application.StartupPath
