@@ -127,7 +127,7 @@ Public Class dispositivo
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim up As String = ""
+        Dim devicestring As String = ""
         Dim iniplace, tunnel, wifi, port, pass, dev As String
         iniplace = Application.StartupPath
         tunnel = tunnelip.Text
@@ -137,57 +137,57 @@ Public Class dispositivo
         ' Only LastDevice values 1 to 3 select a section.
         dev = IniRead(iniplace & "\conf.ini", "Suite", "LastDevice")
         If dev = "1" Then
-            up = "Device1"
+            devicestring = "Device1"
         ElseIf dev = "2" Then
-            up = "Device2"
+            devicestring = "Device2"
         ElseIf dev = "3" Then
-            up = "Device3"
+            devicestring = "Device3"
         End If
         ' Only name, Wi-Fi address and password are required. A group with no option checked
         ' writes nothing, so that key keeps its earlier value in the file.
         If txtname.Text <> "" And wifiip.Text <> "" And txtpass.Text <> "" Then
-            Call IniWrite(iniplace & "\device.ini", up, "Name", txtname.Text)
+            Call IniWrite(iniplace & "\device.ini", devicestring, "Name", txtname.Text)
             If iphone2.Checked = True Then
-                Call IniWrite(iniplace & "\device.ini", up, "Model", "iPhone 2G")
+                Call IniWrite(iniplace & "\device.ini", devicestring, "Model", "iPhone 2G")
             ElseIf iphone3.Checked = True Then
-                Call IniWrite(iniplace & "\device.ini", up, "Model", "iPhone 3G")
+                Call IniWrite(iniplace & "\device.ini", devicestring, "Model", "iPhone 3G")
             ElseIf ipod.Checked = True Then
-                Call IniWrite(iniplace & "\device.ini", up, "Model", "iPod Touch")
+                Call IniWrite(iniplace & "\device.ini", devicestring, "Model", "iPod Touch")
             End If
             If firm1.Checked = True Then
-                Call IniWrite(iniplace & "\device.ini", up, "Firmware", "1.1.1")
+                Call IniWrite(iniplace & "\device.ini", devicestring, "Firmware", "1.1.1")
             ElseIf firm2.Checked = True Then
-                Call IniWrite(iniplace & "\device.ini", up, "Firmware", "1.1.2")
+                Call IniWrite(iniplace & "\device.ini", devicestring, "Firmware", "1.1.2")
             ElseIf firm3.Checked = True Then
-                Call IniWrite(iniplace & "\device.ini", up, "Firmware", "1.1.3")
+                Call IniWrite(iniplace & "\device.ini", devicestring, "Firmware", "1.1.3")
             ElseIf firm4.Checked = True Then
-                Call IniWrite(iniplace & "\device.ini", up, "Firmware", "1.1.4")
+                Call IniWrite(iniplace & "\device.ini", devicestring, "Firmware", "1.1.4")
             ElseIf firm5.Checked = True Then
-                Call IniWrite(iniplace & "\device.ini", up, "Firmware", "1.1.5")
+                Call IniWrite(iniplace & "\device.ini", devicestring, "Firmware", "1.1.5")
             ElseIf firm6.Checked = True Then
-                Call IniWrite(iniplace & "\device.ini", up, "Firmware", "2.0")
+                Call IniWrite(iniplace & "\device.ini", devicestring, "Firmware", "2.0")
             ElseIf firm7.Checked = True Then
-                Call IniWrite(iniplace & "\device.ini", up, "Firmware", "2.0.1")
+                Call IniWrite(iniplace & "\device.ini", devicestring, "Firmware", "2.0.1")
             ElseIf firm8.Checked = True Then
-                Call IniWrite(iniplace & "\device.ini", up, "Firmware", "2.0.2")
+                Call IniWrite(iniplace & "\device.ini", devicestring, "Firmware", "2.0.2")
             End If
             If size1.Checked = True Then
-                Call IniWrite(iniplace & "\device.ini", up, "Size", "4 GB")
+                Call IniWrite(iniplace & "\device.ini", devicestring, "Size", "4 GB")
             ElseIf size2.Checked = True Then
-                Call IniWrite(iniplace & "\device.ini", up, "Size", "8 GB")
+                Call IniWrite(iniplace & "\device.ini", devicestring, "Size", "8 GB")
             ElseIf size3.Checked = True Then
-                Call IniWrite(iniplace & "\device.ini", up, "Size", "16 GB")
+                Call IniWrite(iniplace & "\device.ini", devicestring, "Size", "16 GB")
             ElseIf size4.Checked = True Then
-                Call IniWrite(iniplace & "\device.ini", up, "Size", "32 GB")
+                Call IniWrite(iniplace & "\device.ini", devicestring, "Size", "32 GB")
             End If
-            Call IniWrite(iniplace & "\device.ini", up, "TunnelIp", tunnel)
-            Call IniWrite(iniplace & "\device.ini", up, "WiFiIp", wifi)
-            Call IniWrite(iniplace & "\device.ini", up, "Port", port)
-            Call IniWrite(iniplace & "\device.ini", up, "Password", pass)
+            Call IniWrite(iniplace & "\device.ini", devicestring, "TunnelIp", tunnel)
+            Call IniWrite(iniplace & "\device.ini", devicestring, "WiFiIp", wifi)
+            Call IniWrite(iniplace & "\device.ini", devicestring, "Port", port)
+            Call IniWrite(iniplace & "\device.ini", devicestring, "Password", pass)
             ' First goes to conf.ini, not device.ini. It is set only after every device key has
             ' been written.
             Call IniWrite(iniplace & "\conf.ini", "Suite", "First", "0")
-            Call IniWrite(iniplace & "\device.ini", up, "ConfDone", "1")
+            Call IniWrite(iniplace & "\device.ini", devicestring, "ConfDone", "1")
             ' Restart shuts the application down and starts a new instance.
             Application.Restart()
             Me.Close()
@@ -197,55 +197,55 @@ Public Class dispositivo
     End Sub
 
     Private Sub dispositivo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim up As String = ""
+        Dim devicestring As String = ""
         Dim iniplace, dev As String
         iniplace = Application.StartupPath
         dev = IniRead(iniplace & "\conf.ini", "Suite", "LastDevice")
         If dev = "1" Then
-            up = "Device1"
+            devicestring = "Device1"
         ElseIf dev = "2" Then
-            up = "Device2"
+            devicestring = "Device2"
         ElseIf dev = "3" Then
-            up = "Device3"
+            devicestring = "Device3"
         End If
-        txtname.Text = IniRead(iniplace & "\device.ini", up, "Name")
+        txtname.Text = IniRead(iniplace & "\device.ini", devicestring, "Name")
         ' Checking a model runs its handler, which sets which firmware and size options are
         ' enabled. This must happen before those options are restored below.
-        If IniRead(iniplace & "\device.ini", up, "Model") = "iPhone 2G" Then
+        If IniRead(iniplace & "\device.ini", devicestring, "Model") = "iPhone 2G" Then
             iphone2.Checked = True
-        ElseIf IniRead(iniplace & "\device.ini", up, "Model") = "iPhone 3G" Then
+        ElseIf IniRead(iniplace & "\device.ini", devicestring, "Model") = "iPhone 3G" Then
             iphone3.Checked = True
-        ElseIf IniRead(iniplace & "\device.ini", up, "Model") = "iPod Touch" Then
+        ElseIf IniRead(iniplace & "\device.ini", devicestring, "Model") = "iPod Touch" Then
             ipod.Checked = True
         End If
-        If IniRead(iniplace & "\device.ini", up, "Firmware") = "1.1.1" Then
+        If IniRead(iniplace & "\device.ini", devicestring, "Firmware") = "1.1.1" Then
             firm1.Checked = True
-        ElseIf IniRead(iniplace & "\device.ini", up, "Firmware") = "1.1.2" Then
+        ElseIf IniRead(iniplace & "\device.ini", devicestring, "Firmware") = "1.1.2" Then
             firm2.Checked = True
-        ElseIf IniRead(iniplace & "\device.ini", up, "Firmware") = "1.1.3" Then
+        ElseIf IniRead(iniplace & "\device.ini", devicestring, "Firmware") = "1.1.3" Then
             firm3.Checked = True
-        ElseIf IniRead(iniplace & "\device.ini", up, "Firmware") = "1.1.4" Then
+        ElseIf IniRead(iniplace & "\device.ini", devicestring, "Firmware") = "1.1.4" Then
             firm4.Checked = True
-        ElseIf IniRead(iniplace & "\device.ini", up, "Firmware") = "1.1.5" Then
+        ElseIf IniRead(iniplace & "\device.ini", devicestring, "Firmware") = "1.1.5" Then
             firm5.Checked = True
-        ElseIf IniRead(iniplace & "\device.ini", up, "Firmware") = "2.0" Then
+        ElseIf IniRead(iniplace & "\device.ini", devicestring, "Firmware") = "2.0" Then
             firm6.Checked = True
-        ElseIf IniRead(iniplace & "\device.ini", up, "Firmware") = "2.0.1" Then
+        ElseIf IniRead(iniplace & "\device.ini", devicestring, "Firmware") = "2.0.1" Then
             firm7.Checked = True
-        ElseIf IniRead(iniplace & "\device.ini", up, "Firmware") = "2.0.2" Then
+        ElseIf IniRead(iniplace & "\device.ini", devicestring, "Firmware") = "2.0.2" Then
             firm8.Checked = True
         End If
-        If IniRead(iniplace & "\device.ini", up, "Size") = "4 GB" Then
+        If IniRead(iniplace & "\device.ini", devicestring, "Size") = "4 GB" Then
             size1.Checked = True
-        ElseIf IniRead(iniplace & "\device.ini", up, "Size") = "8 GB" Then
+        ElseIf IniRead(iniplace & "\device.ini", devicestring, "Size") = "8 GB" Then
             size2.Checked = True
-        ElseIf IniRead(iniplace & "\device.ini", up, "Size") = "16 GB" Then
+        ElseIf IniRead(iniplace & "\device.ini", devicestring, "Size") = "16 GB" Then
             size3.Checked = True
-        ElseIf IniRead(iniplace & "\device.ini", up, "Size") = "32 GB" Then
+        ElseIf IniRead(iniplace & "\device.ini", devicestring, "Size") = "32 GB" Then
             size4.Checked = True
         End If
-        wifiip.Text = IniRead(iniplace & "\device.ini", up, "WiFiIp")
-        txtpass.Text = IniRead(iniplace & "\device.ini", up, "Password")
+        wifiip.Text = IniRead(iniplace & "\device.ini", devicestring, "WiFiIp")
+        txtpass.Text = IniRead(iniplace & "\device.ini", devicestring, "Password")
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
