@@ -317,7 +317,7 @@ Public Class suite
 
         Dim deviceraw As String
         Dim devicestring As String = ""
-        Dim wifiip As String
+        Dim deviceip As String
         Dim password As String
         Dim pathname As String = Application.StartupPath
 
@@ -340,10 +340,10 @@ Public Class suite
 
         ' The radio buttons choose the address: WiFiIp for Wi-Fi, Tunnelip for the USB tunnel.
         If radiowifi.Checked = True Then
-            wifiip = IniRead(pathname & "\device.ini", devicestring, "WiFiIp", "", False)
+            deviceip = IniRead(pathname & "\device.ini", devicestring, "WiFiIp", "", False)
 
         ElseIf radiotunnel.Checked = True Then
-            wifiip = IniRead(pathname & "\device.ini", devicestring, "Tunnelip", "", False)
+            deviceip = IniRead(pathname & "\device.ini", devicestring, "Tunnelip", "", False)
 
             ' Process names are matched without ".exe". In tunnel mode iTunnel is started first,
             ' so the client launched below can connect through it.
@@ -356,7 +356,7 @@ Public Class suite
         ' Address and password go through QuoteArg, so spaces or quotes in the password stay one
         ' argument.
         Shell(pathname & "\iConnect\iConnect.exe -N -D 1080 " & QuoteArg("root@" & _
-        wifiip) & " -pw " & QuoteArg(password), AppWinStyle.Hide, True, 10)
+        deviceip) & " -pw " & QuoteArg(password), AppWinStyle.Hide, True, 10)
 
         ' The console window is looked up by its class and by the client's path, which is its
         ' title. If no window matches, no keys are sent.
@@ -387,7 +387,7 @@ Public Class suite
 
     Private Sub imgputty_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imgputty.Click
         Dim pathname As String = Application.StartupPath
-        Dim wifiip As String
+        Dim deviceip As String
         Dim password As String
         Dim deviceraw As String
         Dim devicestring As String = ""
@@ -410,10 +410,10 @@ Public Class suite
         password = IniRead(pathname & "\device.ini", devicestring, "Password", "", False)
 
         If radiowifi.Checked = True Then
-            wifiip = IniRead(pathname & "\device.ini", devicestring, "WiFiIp", "", False)
+            deviceip = IniRead(pathname & "\device.ini", devicestring, "WiFiIp", "", False)
 
         ElseIf radiotunnel.Checked = True Then
-            wifiip = IniRead(pathname & "\device.ini", devicestring, "Tunnelip", "", False)
+            deviceip = IniRead(pathname & "\device.ini", devicestring, "Tunnelip", "", False)
 
             If Process.GetProcessesByName("iTunnel").Length = 0 Then
                 imgitunnel_Click(sender, e)
@@ -423,7 +423,7 @@ Public Class suite
 
         ' Unlike iConnect, the terminal opens visible and takes focus.
         Shell(pathname & "\Terminal\Terminal.exe " & QuoteArg("root@" & _
-            wifiip) & " -pw " & QuoteArg(password), AppWinStyle.NormalFocus, True, 10)
+            deviceip) & " -pw " & QuoteArg(password), AppWinStyle.NormalFocus, True, 10)
 
     End Sub
 
@@ -439,7 +439,7 @@ Public Class suite
 
     Private Sub imgwinscp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imgwinscp.Click
         Dim pathname As String = Application.StartupPath
-        Dim wifiip As String
+        Dim deviceip As String
         Dim password As String
         Dim deviceraw As String
         Dim devicestring As String = ""
@@ -462,10 +462,10 @@ Public Class suite
         password = IniRead(pathname & "\device.ini", devicestring, "Password", "", False)
 
         If radiowifi.Checked = True Then
-            wifiip = IniRead(pathname & "\device.ini", devicestring, "WiFiIp", "", False)
+            deviceip = IniRead(pathname & "\device.ini", devicestring, "WiFiIp", "", False)
 
         ElseIf radiotunnel.Checked = True Then
-            wifiip = IniRead(pathname & "\device.ini", devicestring, "Tunnelip", "", False)
+            deviceip = IniRead(pathname & "\device.ini", devicestring, "Tunnelip", "", False)
 
             If Process.GetProcessesByName("iTunnel").Length = 0 Then
                 imgitunnel_Click(sender, e)
@@ -476,7 +476,7 @@ Public Class suite
         ' The whole URL, password included, is passed as a single quoted argument. The password
         ' is escaped for the URL, so an @, : or / in it does not end the user part.
         Shell(pathname & "\FileBrowser\FileBrowser.exe " & QuoteArg("sftp://root:" & _
-        Uri.EscapeDataString(password) & "@" & wifiip), AppWinStyle.NormalFocus, True, 10)
+        Uri.EscapeDataString(password) & "@" & deviceip), AppWinStyle.NormalFocus, True, 10)
 
 
     End Sub
